@@ -58,6 +58,7 @@ static int parse(char *line, char **name, char **value)
     return 2;
 }
 
+/* Looks for key in section app of text; where it is missing, notes where the section ends. */
 static void find(const char *text, const char *app, const char *key, struct spot *at)
 {
     size_t pos = 0, len = strlen(text);
@@ -111,13 +112,12 @@ int WritePrivateProfileStringA(const char *app, const char *key, const char *val
     struct spot at = {0};
     size_t from, to;
     FILE *f;
-    int ok;
+    int ok = 0;
     if (!text) text = strdup("");
     find(text, app, key, &at);
-    from = to = at.key ? at.line : at.section ? at.end : strlen(text);
-    if (at.key) to = at.next;
+    from = at.key ? at.line : at.section ? at.end : strlen(text);
+    to = at.key ? at.next : from;
     f = fopen(path, "wb");
-    ok = f != NULL;
     if (f) {
         fwrite(text, 1, from, f);
         if (from > 0 && text[from - 1] != '\n') fputc('\n', f);
